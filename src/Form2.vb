@@ -110,7 +110,7 @@ Public Class Form2
         Dim strFIL As String
 
         'アイテムファイル
-        strFIL = System.IO.Path.GetDirectoryName(Form1.FILE) & "\ITEM.CNX.bmp"
+        strFIL = System.IO.Path.Combine(System.IO.Path.GetDirectoryName(Form1.FILE), "ITEM.CNX.bmp")
         ' A missing sheet is replaced by a 1x1 bitmap so the calls below still have an image to
         ' work on.
         If Dir(strFIL) = "" Then
@@ -120,7 +120,7 @@ Public Class Form2
         End If
 
         'エフェクトファイル
-        strFIL = System.IO.Path.GetDirectoryName(Form1.FILE) & "\EFF.CNX.bmp"
+        strFIL = System.IO.Path.Combine(System.IO.Path.GetDirectoryName(Form1.FILE), "EFF.CNX.bmp")
         If Dir(strFIL) = "" Then
             bmpGRP2 = New Bitmap(1, 1)
         Else
