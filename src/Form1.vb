@@ -30,8 +30,8 @@ Public Class Form1
     End Sub
 
     'セルの種類
-    Public Function TypeIndex(ByVal cell As DataGridViewCell) As Integer
-        Return Array.IndexOf(bmpTIL, cell.Value)
+    Public Function TypeIndex(ByVal celTIL As DataGridViewCell) As Integer
+        Return Array.IndexOf(bmpTIL, celTIL.Value)
     End Function
 
     'マップ読込
