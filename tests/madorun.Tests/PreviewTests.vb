@@ -19,7 +19,7 @@ Public Class PreviewTests
         Return CType(frmMAP.DataGridView1.Rows(intY \ 16).Cells(intX \ 16).Value, Bitmap).GetPixel(intX Mod 16, intY Mod 16).ToArgb
     End Function
 
-    'スプライトシート: 点 (0,0) が透過色、rctSPR が塗られる
+    'スプライトシート: 点 (0,0) が透過色、objSPR の (範囲, 色) の組が塗られる
     Private Sub MakeSheet(ByVal strNAM As String, ByVal intW As Integer, ByVal intH As Integer, ParamArray objSPR() As Object)
         Dim bmpSHT As New Bitmap(intW, intH)
         Dim grpBUF As Graphics = Graphics.FromImage(bmpSHT)
