@@ -30,8 +30,8 @@ Module Module1
     '   機能：バイナリファイルを配列にロードする。
     '-------------------------------------------------------------------------------
     Public Function BIN_READ(ByVal strNAM As String, ByRef bytBUF() As Byte) As Boolean
+        Dim stmDAT As FileStream = Nothing
         Try
-            Dim stmDAT As FileStream
             Dim lngSIZ As Long
             Dim lngCNT As Long
 
@@ -53,6 +53,7 @@ Module Module1
         Catch ex As Exception
             ' Any failure returns False with no reason given; bytBUF may already have been
             ' replaced.
+            If stmDAT IsNot Nothing Then stmDAT.Close()
             Return False
         End Try
 
@@ -67,8 +68,8 @@ Module Module1
     '   機能：配列からバイナリファイルにセーブする。
     '-------------------------------------------------------------------------------
     Public Function BIN_WRITE(ByVal strNAM As String, ByVal bytBUF() As Byte) As Boolean
+        Dim stmDAT As FileStream = Nothing
         Try
-            Dim stmDAT As FileStream
 
             'ファイルオープン
             stmDAT = New FileStream(strNAM, FileMode.Create, FileAccess.Write)
@@ -79,6 +80,7 @@ Module Module1
             Return True
 
         Catch ex As Exception
+            If stmDAT IsNot Nothing Then stmDAT.Close()
             Return False
         End Try
 
