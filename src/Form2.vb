@@ -55,7 +55,7 @@ Public Class Form2
             grpBUF.InterpolationMode = Drawing2D.InterpolationMode.NearestNeighbor
             grpBUF.Clear(Color.Black)
 
-            Dim bmpOBJ As New Bitmap(16, 16)
+            Dim bmpOBJ As Bitmap
 
             'マップタイル描画
             For intX As Integer = 0 To .Columns.Count - 1
@@ -161,6 +161,8 @@ Public Class Form2
         End With
 
         grpBUF.Dispose()
+        bmpGRP1.Dispose()
+        bmpGRP2.Dispose()
 
     End Sub
 
