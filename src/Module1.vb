@@ -97,8 +97,6 @@ Module Module1
     Public Function FILE_DLG(ByVal strTYP As String, ByVal bolOPN As Boolean, ByRef strFLE As String, _
                              Optional ByRef strDIR As String = "") As Boolean
         Dim FD As FileDialog
-        Dim strMSG As String = ""
-        Dim strTTL As String = ""
 
         ' True shows an open dialog, False a save dialog.
         If bolOPN Then
